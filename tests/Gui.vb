@@ -1,0 +1,57 @@
+Imports System.Reflection
+Imports WindowHider
+
+''' <summary>
+''' What the tests share: the message loop, a window to hide, what the window list says of it, and
+''' the program's private handlers (as the forms' own clicks reach them).
+''' </summary>
+Module Gui
+    Function PumpUntil(ByVal Done As Func(Of Boolean), Optional ByVal Seconds As Double = 5) As Boolean
+        Dim Limit As Date = Now.AddSeconds(Seconds)
+        Do
+            Application.DoEvents()
+            If Done() Then Return True
+            Threading.Thread.Sleep(20)
+        Loop While Now < Limit
+        Return False
+    End Function
+
+    Function OpenTarget(ByVal Title As String) As Form
+        Dim Target As New Form With {.Text = Title}
+        Target.Show()
+        PumpUntil(Function() Shown(Title))
+        Return Target
+    End Function
+
+    ''' <summary>True when getWindowList lists a visible window with this title.</summary>
+    Function Shown(ByVal Title As String) As Boolean
+        Dim Entries As New ArrayList
+        getWindowList(Entries)
+        For Each Entry As String In Entries
+            Dim arr() As String = Split(Entry, "//909//")
+            If arr(2) = Title And arr(3) = "True" Then Return True
+        Next
+        Return False
+    End Function
+
+    Function Invoke(ByVal Target As Object, ByVal Name As String, ByVal ParamArray Args() As Object) As Object
+        Dim Method As MethodInfo = Target.GetType().GetMethod(Name, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public)
+        Return Method.Invoke(Target, Args)
+    End Function
+
+    Function Field(ByVal Target As Object, ByVal Name As String) As Object
+        Return Target.GetType().GetField(Name, BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(Target)
+    End Function
+
+    ''' <summary>The program's main form, started as the program starts it (behind the gate).</summary>
+    Function MainForm() As HIDEwin
+        Dim Main As HIDEwin = WindowHider.My.MyProject.Forms.HIDEwin
+        Main.Show()
+        PumpUntil(Function() Not Main.Visible)
+        Return Main
+    End Function
+
+    Function OpenForm(Of T As Form)() As T
+        Return Application.OpenForms.OfType(Of T).FirstOrDefault()
+    End Function
+End Module
