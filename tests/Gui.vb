@@ -46,12 +46,40 @@ Module Gui
     ''' <summary>The program's main form, started as the program starts it (behind the gate).</summary>
     Function MainForm() As HIDEwin
         Dim Main As HIDEwin = WindowHider.My.MyProject.Forms.HIDEwin
-        Main.Show()
-        PumpUntil(Function() Not Main.Visible)
+        If Not Main.IsHandleCreated Then
+            Main.Show()
+            PumpUntil(Function() Not Main.Visible)
+        End If
         Return Main
     End Function
 
     Function OpenForm(Of T As Form)() As T
         Return Application.OpenForms.OfType(Of T).FirstOrDefault()
     End Function
+End Module
+
+Module Programs
+    ''' <summary>
+    ''' Starts xlogo under another name, so that its process is named like the program a job looks
+    ''' for, and waits for its window.
+    ''' </summary>
+    Function StartNamed(ByVal Name As String, ByVal Title As String, Optional ByVal Arguments As String = "") As Process
+        Dim Folder As String = IO.Path.Combine(IO.Path.GetTempPath(), "wh-" & Guid.NewGuid().ToString("N"))
+        IO.Directory.CreateDirectory(Folder)
+        Dim Program As String = IO.Path.Combine(Folder, Name)
+        If Arguments = "" Then
+            IO.File.Copy("/usr/bin/xlogo", Program)
+            Arguments = "-title """ & Title & """"
+        Else
+            IO.File.Copy("/bin/sh", Program)
+        End If
+        Process.Start("chmod", "+x " & Program).WaitForExit()
+        Dim Started As Process = Process.Start(Program, Arguments)
+        PumpUntil(Function() Shown(Title))
+        Return Started
+    End Function
+
+    Sub Key(ByVal Name As String)
+        Process.Start("xdotool", "key " & Name).WaitForExit()
+    End Sub
 End Module
