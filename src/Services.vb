@@ -412,8 +412,8 @@ Public Class Services
 
     Public Shared Function RegisterTrial() As Boolean
         ' Register Trial
-        Dim SqlUser As New SqlCommand("INSERT INTO Registrations (Date, Serial, ProductKey, AcceptedEULA) VALUES (DateAdd(dd, 14, GetDate()), @SN, '', GETDATE())", SqlConn)
         Try
+            Dim SqlUser As New SqlCommand("INSERT INTO Registrations (Date, Serial, ProductKey, AcceptedEULA) VALUES (DateAdd(dd, 14, GetDate()), @SN, '', GETDATE())", SqlConn)
             ' Set the new serial number
             SqlUser.Parameters.Clear()
             SqlUser.Parameters.Add("@SN", SqlDbType.NVarChar).Value = GetHDSerialNumber() & GetBIOSSerialNumber

@@ -46,7 +46,8 @@ Module Gui
     ''' <summary>The program's main form, started as the program starts it (behind the gate).</summary>
     Function MainForm() As HIDEwin
         Dim Main As HIDEwin = WindowHider.My.MyProject.Forms.HIDEwin
-        If Not Main.IsHandleCreated Then
+        ' Other forms hide HIDEwin before it is ever shown; its Load starts TMouse.
+        If Not Main.TMouse.Enabled Then
             Main.Show()
             PumpUntil(Function() Not Main.Visible)
         End If
@@ -83,3 +84,37 @@ Module Programs
         Process.Start("xdotool", "key " & Name).WaitForExit()
     End Sub
 End Module
+
+''' <summary>
+''' Closes each dialog a Timer finds open while a modal loop runs (Register, a message box), keeping
+''' the message box texts.
+''' </summary>
+Class DialogCloser
+    Public Messages As New List(Of String)
+    Public Closed As New List(Of String)
+    Private WithEvents Ticker As New Timer With {.Interval = 200}
+
+    Sub New(ByVal ParamArray FormNames() As String)
+        Names = FormNames
+        Ticker.Start()
+    End Sub
+
+    Private Names() As String
+
+    Private Sub Ticker_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Ticker.Tick
+        For Each Open As Form In Application.OpenForms.Cast(Of Form).ToList()
+            If Open.Visible And (Names.Contains(Open.Name) Or Open.GetType().Name = "MessageBoxForm") Then
+                If Open.GetType().Name = "MessageBoxForm" Then
+                    Messages.Add(Field(Open, "msgbox_text"))
+                    Open.DialogResult = DialogResult.OK
+                End If
+                Closed.Add(Open.Name)
+                Open.Close()
+            End If
+        Next
+    End Sub
+
+    Sub [Stop]()
+        Ticker.Stop()
+    End Sub
+End Class

@@ -1,0 +1,147 @@
+Imports System.Collections.ObjectModel
+Imports Microsoft.VisualBasic.ApplicationServices
+Imports WindowHider
+
+Public Class ScreensTests
+    <Fact>
+    Public Sub StartGateShowsRegisterAndEndsWhenStillLocked()
+        Dim App As New WindowHider.My.MyApplication
+        Dim Start As New StartupEventArgs(New ReadOnlyCollection(Of String)(New String() {}))
+        Dim Closer As New DialogCloser("Register")
+        Invoke(App, "MyApplication_Startup", App, Start)
+        Closer.Stop()
+        Assert.Contains("Register", Closer.Closed)
+        Assert.True(Services.Locked)
+        Assert.True(Start.Cancel)
+    End Sub
+
+    <Fact>
+    Public Sub RegisterTrialFailsWithItsMessageWhenTheServerRefuses()
+        Dim Dialog As New Register
+        Dialog.Show()
+        Dialog.TB1.Text = "abcde"
+        Assert.Equal("ABCDE", Dialog.TB1.Text)
+        Assert.True(Dialog.TB2.Focused Or Not Dialog.ContainsFocus)
+        Services.NoTrial = False
+        Dialog.CBAgree.Checked = True
+        Assert.False(Dialog.BTNREG.Enabled)
+        Assert.True(Dialog.BtnTrial.Enabled)
+        Dim Closer As New DialogCloser()
+        Dialog.BtnTrial.PerformClick()
+        Closer.Stop()
+        Assert.Contains(Closer.Messages, Function(M) M.Contains("unexpected error"))
+        Assert.True(Dialog.Visible)
+        Dialog.Close()
+    End Sub
+
+    <Fact>
+    Public Sub SettingsStoresAndRegistersTheKeysAndThePassword()
+        Dim Run As String = "SOFTWARE\MICROSOFT\WINDOWS\CURRENTVERSION\RUN"
+        My.Computer.Registry.CurrentUser.DeleteSubKey(Run, False)
+        My.Computer.Registry.CurrentUser.DeleteSubKeyTree("SOFTWARE\ALRERIO\WH\Settings", False)
+        Dim Broken As New Settings
+        Broken.Show()
+        Assert.Equal("", Broken.TBEscapeKey.Text)
+        Broken.Close()
+        My.Computer.Registry.CurrentUser.CreateSubKey(Run)
+
+        Dim Main As HIDEwin = MainForm()
+        Dim Form As New Settings
+        Form.Show()
+        PumpUntil(Function() Field(Form, "Loaded"))
+        Assert.Equal("F2", Form.TBEscapeKey.Text)
+        Form.CBAutoRun.Checked = True
+        Assert.Equal(Application.ExecutablePath, My.Computer.Registry.CurrentUser.OpenSubKey(Run).GetValue("WindowHider"))
+        Invoke(Form, "TBEscapeKey_KeyUp", Form.TBEscapeKey, New KeyEventArgs(Keys.F1))
+        Assert.Equal("F2", Form.TBEscapeKey.Text)
+        Invoke(Form, "TBEscapeKey_KeyUp", Form.TBEscapeKey, New KeyEventArgs(Keys.F7))
+        Dim Key As Microsoft.Win32.RegistryKey = My.Computer.Registry.CurrentUser.OpenSubKey("SOFTWARE\ALRERIO\WH\Settings")
+        Assert.Equal("118", Key.GetValue("EscapeKey"))
+        Invoke(Form, "TBEscapeKey_KeyUp", Form.TBEscapeKey, New KeyEventArgs(Keys.F2))
+        Form.CBDefaultPassword.Checked = True
+        Form.TBPassword.Text = "one"
+        Form.TBConfirm.Text = "two"
+        Assert.Equal("", Key.GetValue("DPH"))
+        Form.TBConfirm.Text = "one"
+        Assert.Equal(Services.GenerateHash("one"), Key.GetValue("DPH"))
+        Form.Close()
+        Key.Close()
+        My.Computer.Registry.CurrentUser.OpenSubKey("SOFTWARE\ALRERIO\WH\Settings", True).SetValue("DPH", "")
+    End Sub
+End Class
+
+Public Class OtherScreensTests
+    <Fact>
+    Public Sub CustomActionsKeepsItsRulesAndTakesARunningProgram()
+        My.Computer.Registry.CurrentUser.DeleteSubKeyTree("SOFTWARE\ALRERIO\WH\Settings\Custom", False)
+        Dim Form As New CustomActions
+        Form.Show()
+        Form.TBTitle.Text = "Bad;Title"
+        Assert.False(Form.BAddTitle.Enabled)
+        For I As Integer = 1 To 9
+            Form.TBTitle.Text = "Title" & I
+            Invoke(Form, "BAddTitle_Click")
+        Next
+        Assert.Equal(8, Form.LBTitles.Items.Count)
+        Dim Key As Microsoft.Win32.RegistryKey = My.Computer.Registry.CurrentUser.OpenSubKey("SOFTWARE\ALRERIO\WH\Settings\Custom")
+        Assert.Equal("title1;title2;title3;title4;title5;title6;title7;title8", Services.AES_Decrypt(Key.GetValue("Ts"), CustomActions.Pass))
+        Form.RB2TR.Checked = True
+        Form.RBTR.Checked = True
+        Assert.Equal("TR", Key.GetValue("M"))
+        Assert.Equal("TL", Key.GetValue("M2"))
+        Form.CBEnabled.Checked = True
+        Assert.Equal("T", Key.GetValue("E"))
+
+        Dim Target As Form = OpenTarget("Running program")
+        MainForm()
+        Form.BAddRunProg.PerformClick()
+        Dim List As Windows = OpenForm(Of Windows)()
+        List.LBCVW.SelectedIndex = List.LBCVW.Items.IndexOf("Running program")
+        List.BAdd.PerformClick()
+        Assert.Contains(Process.GetCurrentProcess().ProcessName.ToLower, Form.LBNames.Items.Cast(Of String))
+        List.Close()
+        Form.CBEnabled.Checked = False
+        Form.Close()
+        Target.Close()
+    End Sub
+
+    <Fact>
+    Public Sub AboutOpensWithoutAProductKey()
+        Dim Form As New About
+        Form.Show()
+        Assert.True(Form.Visible)
+        Assert.Equal("1.00", Form.LBLVersionNumber.Text)
+        Form.Close()
+    End Sub
+
+    <Fact>
+    Public Sub PasswordRaisesCorrectForTheDefaultPassword()
+        My.Computer.Registry.CurrentUser.CreateSubKey("SOFTWARE\ALRERIO\WH\Settings").SetValue("DPH", Services.GenerateHash("pass"))
+        Dim Form As New Password
+        Dim Correct As Boolean = False
+        AddHandler Form.Correct, Sub() Correct = True
+        Form.Show()
+        Form.TBPassword.Text = "pas"
+        Assert.False(Correct)
+        Form.TBPassword.Text = "pass"
+        Assert.True(Correct)
+        My.Computer.Registry.CurrentUser.OpenSubKey("SOFTWARE\ALRERIO\WH\Settings", True).SetValue("DPH", "")
+    End Sub
+
+    <Fact>
+    Public Sub WindowOpenerDetailsAndHidesTheChosenWindow()
+        Dim Target As Form = OpenTarget("Opened target")
+        Dim Form As New WindowOpener
+        Form.Show()
+        Form.ListBox1.SelectedIndex = Form.ListBox1.Items.IndexOf("Opened target")
+        Invoke(Form, "ListBox1_DoubleClick", Form.ListBox1, EventArgs.Empty)
+        Assert.Equal("True", Form.LBLVisible.Text)
+        Assert.Equal(CStr(Process.GetCurrentProcess().Id), Form.LBLPID.Text)
+        Form.Button2.PerformClick()
+        Assert.False(Shown("Opened target"))
+        Form.Button1.PerformClick()
+        Assert.True(Shown("Opened target"))
+        Form.Close()
+        Target.Close()
+    End Sub
+End Class
