@@ -256,17 +256,21 @@ Public Class HIDEwin
         Return Split(Services.AES_Decrypt(Setting(Name, "", CustomKey), CustomActions.Pass), ";").Where(Function(S) S <> "").ToArray
     End Function
 
+    Private Function ParentName(ByVal Id As Integer) As String
+        Try
+            Return ProcessName(CInt(ProcessExtension.GetParentProcessID(Process.GetProcessById(Id))))
+        Catch ex As Exception
+            Return ""
+        End Try
+    End Function
+
     Private Sub HideCustom()
         Dim Titles() As String = CustomList("Ts")
         Dim Names() As String = CustomList("Ns")
         For Each Win As Window In VisibleWindows()
             If Win.Title <> "" Then
-                Dim Parent As String = ""
-                Try
-                    Parent = ProcessName(CInt(ProcessExtension.GetParentProcessID(Process.GetProcessById(Win.OwningProcessID))))
-                Catch ex As Exception
-                End Try
-                If Titles.Any(Function(T) Win.Title.ToLower.Contains(T)) Or Names.Contains(ProcessName(Win.OwningProcessID).ToLower) Or Names.Contains(Parent.ToLower) Then
+                ' The parent is looked up (a whole process snapshot) only when title and name miss.
+                If Titles.Any(Function(T) Win.Title.ToLower.Contains(T)) OrElse Names.Contains(ProcessName(Win.OwningProcessID).ToLower) OrElse Names.Contains(ParentName(Win.OwningProcessID).ToLower) Then
                     Win.Hide()
                     CustomWinList.Add(Win)
                 End If
