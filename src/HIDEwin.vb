@@ -320,4 +320,11 @@ Public Class HIDEwin
     Private Sub ExitToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ExitToolStripMenuItem.Click
         Close()
     End Sub
+
+    ''' <summary>
+    ''' The tray icon goes with the form (Exit, or Uninstall from About), so the program ends at once.
+    ''' </summary>
+    Private Sub HIDEwin_FormClosed(ByVal sender As Object, ByVal e As FormClosedEventArgs) Handles Me.FormClosed
+        NI1.Visible = False
+    End Sub
 End Class

@@ -225,18 +225,18 @@ Public Class Settings
         ' Accepts only F1 to F24 (codes 112 to 135) with at least one modifier. "Ctrl + Alt + " is
         ' rejected because Ctrl and Alt without Shift leave modkeyv at 0, and the key would
         ' register with no modifiers.
-        If e.KeyValue > 111 And e.KeyValue < 136 And TBKeystrokeToggleIcon.Text <> "" And TBKeystrokeToggleIcon.Text <> "Ctrl + Alt + " Then
+        If CInt(e.KeyCode) > 111 And CInt(e.KeyCode) < 136 And TBKeystrokeToggleIcon.Text <> "" And TBKeystrokeToggleIcon.Text <> "Ctrl + Alt + " Then
             Box = 0
             TBEscapeKey.Focus()
-            TBKeystrokeToggleIcon.Text += GetFKeyString(e.KeyValue)
+            TBKeystrokeToggleIcon.Text += GetFKeyString(CInt(e.KeyCode))
             RegKey.SetValue("ToggleIconMods", modkeyv.ToString)
-            RegKey.SetValue("ToggleIconKeyV", e.KeyValue.ToString)
+            RegKey.SetValue("ToggleIconKeyV", CInt(e.KeyCode).ToString)
             ' The old registration under the same id is removed first, so choosing the current
             ' keystroke again does not fail against this program's own hotkey.
             HIDEwin.UnregisterHotKey(HIDEwin.Handle, HKID.ToggleIcon)
             ' RegisterHotKey returns 0 when it fails. The choice is still saved to the registry
             ' after the warning.
-            If HIDEwin.RegisterHotKey(HIDEwin.Handle, HKID.ToggleIcon, modkeyv, e.KeyValue) = 0 Then
+            If HIDEwin.RegisterHotKey(HIDEwin.Handle, HKID.ToggleIcon, modkeyv, CInt(e.KeyCode)) = 0 Then
                 MsgBox("Warning: This keystroke is already registered with another program" + vbNewLine + "We recomend choosing another")
             End If
             Shift = False

@@ -80,8 +80,13 @@ Module Programs
         Return Started
     End Function
 
-    Sub Key(ByVal Name As String)
-        Process.Start("xdotool", "key " & Name).WaitForExit()
+    ''' <summary>
+    ''' A key through xdotool ("key", "keydown" or "keyup"), then a pause with the loop running, since
+    ''' Mono reorders a key-up that comes in the same instant as the next key.
+    ''' </summary>
+    Sub Key(ByVal Name As String, Optional ByVal Action As String = "key")
+        Process.Start("xdotool", Action & " " & Name).WaitForExit()
+        PumpUntil(Function() False, 0.2)
     End Sub
 End Module
 

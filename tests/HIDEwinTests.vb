@@ -14,6 +14,14 @@ Public Class HIDEwinTests
         Assert.DoesNotContain("", Titles)
         Target.Close()
     End Sub
+
+    <Fact>
+    Public Sub ExitTakesTheTrayIconDownAndClosesTheMainForm()
+        Dim Main As HIDEwin = MainForm()
+        Main.ExitToolStripMenuItem.PerformClick()
+        Assert.False(Main.NI1.Visible)
+        Assert.True(Main.IsDisposed)
+    End Sub
 End Class
 
 Public Class HideAndShowTests

@@ -68,6 +68,28 @@ Public Class ScreensTests
         Key.Close()
         My.Computer.Registry.CurrentUser.OpenSubKey("SOFTWARE\ALRERIO\WH\Settings", True).SetValue("DPH", "")
     End Sub
+
+    <Fact>
+    Public Sub SettingsTakesAKeystrokeThatTogglesTheIcon()
+        Dim Main As HIDEwin = MainForm()
+        Dim Form As New Settings
+        Form.Show()
+        PumpUntil(Function() Field(Form, "Loaded"))
+        Form.CBAlwaysShowIcon.Checked = False
+        For Each Action As String() In {({"keydown", "ctrl"}), ({"keydown", "shift"}), ({"keydown", "F5"}), ({"keyup", "F5"}), ({"keyup", "shift"}), ({"keyup", "ctrl"})}
+            Key(Action(1), Action(0))
+        Next
+        Assert.Equal("Ctrl + Shift + F5", Form.TBKeystrokeToggleIcon.Text)
+        Dim Stored As Microsoft.Win32.RegistryKey = My.Computer.Registry.CurrentUser.OpenSubKey("SOFTWARE\ALRERIO\WH\Settings")
+        Assert.Equal("6", Stored.GetValue("ToggleIconMods"))
+        Assert.Equal("116", Stored.GetValue("ToggleIconKeyV"))
+        Dim Before As Boolean = Main.NI1.Visible
+        Key("ctrl+shift+F5")
+        Assert.True(PumpUntil(Function() Main.NI1.Visible <> Before))
+        Form.CBAlwaysShowIcon.Checked = True
+        Form.Close()
+        Stored.Close()
+    End Sub
 End Class
 
 Public Class OtherScreensTests
