@@ -155,12 +155,31 @@ static pthread_mutex_t hot_lock = PTHREAD_MUTEX_INITIALIZER;
 /* Caps Lock and Num Lock do not change a hotkey. */
 static const unsigned lock_mods[] = {0, LockMask, Mod2Mask, LockMask | Mod2Mask};
 
+static void grab(KeyCode code, unsigned mods, int on);
+
+/* Takes entry i out (hot_lock held); the grab stays while another entry holds the same keystroke. */
+static void drop(int i) {
+    int j, shared = 0;
+    for (j = 0; j < nhot; j++)
+        if (j != i && hot[j].code == hot[i].code && hot[j].mods == hot[i].mods) shared = 1;
+    if (!shared) grab(hot[i].code, hot[i].mods, 0);
+    XFlush(keys);
+    hot[i] = hot[--nhot];
+}
+
 static void *post_hotkeys(void *unused) {
     XEvent ev;
     int i;
     (void)unused;
     for (;;) {
         XNextEvent(keys, &ev);
+        /* As on Windows, a window's hotkeys go with the window. */
+        if (ev.type == DestroyNotify) {
+            pthread_mutex_lock(&hot_lock);
+            for (i = 0; i < nhot; i++)
+                if (hot[i].hwnd == ev.xdestroywindow.window) drop(i--);
+            pthread_mutex_unlock(&hot_lock);
+        }
         if (ev.type != KeyPress) continue;
         pthread_mutex_lock(&hot_lock);
         for (i = 0; i < nhot; i++) {
@@ -205,6 +224,7 @@ int RegisterHotKey(void *hwnd, int id, int fs, int vk) {
     if (!code) return 0;
     trap(keys);
     grab(code, mods, 1);
+    XSelectInput(keys, WIN(hwnd), StructureNotifyMask);
     if (untrap(keys)) {
         grab(code, mods, 0);
         XFlush(keys);
@@ -226,9 +246,7 @@ int UnregisterHotKey(void *hwnd, int id) {
     pthread_mutex_lock(&hot_lock);
     for (i = 0; i < nhot; i++) {
         if (hot[i].hwnd != WIN(hwnd) || hot[i].id != id) continue;
-        grab(hot[i].code, hot[i].mods, 0);
-        XFlush(keys);
-        hot[i--] = hot[--nhot];
+        drop(i--);
         done = 1;
     }
     pthread_mutex_unlock(&hot_lock);

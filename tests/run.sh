@@ -9,7 +9,7 @@ runner="$packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe"
 log=$(mktemp)
 status=0
 HOME=$(mktemp -d) xvfb-run -a -s "-screen 0 1280x800x24" bash stubs/windows-host.sh \
-  mono "$runner" tests/bin/Debug/net48/WindowHider.Tests.dll -parallel none -noshadow -appdomains denied | tee "$log" || status=$?
+  mono "$runner" tests/bin/Debug/net48/WindowHider.Tests.dll -parallel none -noshadow | tee "$log" || status=$?
 pkill -f '/wh-[0-9a-f]{32}/' || true
 # The summary again as a plain line.
 count() { grep -o "$1: [0-9]*" "$log" | tail -1 | grep -o '[0-9]*$' || echo 0; }
