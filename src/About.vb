@@ -80,8 +80,9 @@ Public Class About
             delbat = delbat & "del """ & Application.ExecutablePath & """" & NewLine
             delbat = delbat & "if exist """ & Application.ExecutablePath & """ goto Begin" & NewLine
             delbat = delbat & "del %0" & NewLine
-            My.Computer.FileSystem.WriteAllText("C:\Temp\delete.bat", delbat, False)
-            Shell("C:\Temp\delete.bat", AppWinStyle.MinimizedFocus, False)
+            Dim delpath As String = IO.Path.Combine(IO.Path.GetTempPath(), "delete.bat")
+            My.Computer.FileSystem.WriteAllText(delpath, delbat, False)
+            Shell("""" & delpath & """", AppWinStyle.MinimizedFocus, False)
 
             HIDEwin.Close()
         End If
@@ -91,7 +92,7 @@ Public Class About
         Dim v As String = Services.GetCurrentVersionNumber()
         Dim maj As Integer = Integer.Parse(Split(v, ".", , CompareMethod.Text)(0))
         Dim MIN As Integer = Integer.Parse(Split(v, ".", , CompareMethod.Text)(1))
-        If maj > HIDEwin.MajorVersion Or MIN > HIDEwin.MinorVersion Then
+        If maj > HIDEwin.MajorVersion Or (maj = HIDEwin.MajorVersion And MIN > HIDEwin.MinorVersion) Then
             If MsgBox("Your current version of Window Hider is out of date." & vbCrLf & "Update Now?", MsgBoxStyle.YesNo, "UPDATE AVAILABLE") = vbYes Then
                 Dim Updater As String = Services.GetUpdaterLink()
                 My.Computer.Network.DownloadFile(Updater, "C:\ALRERIO\WH\TEMP\UPDATER.exe", "", "", True, 100000, True)

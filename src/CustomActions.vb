@@ -49,7 +49,7 @@ Public Class CustomActions
         ' show TR, mute, clear and password on, disabled), so no control needs changing here.
         If RegKey Is Nothing Then
 
-            My.Computer.Registry.CurrentUser.CreateSubKey("SOFTWARE\ALRERIO\WH\Settings\Custom")
+            My.Computer.Registry.CurrentUser.CreateSubKey("SOFTWARE\ALRERIO\WH\Settings\Custom").Close()
             RegKey = My.Computer.Registry.CurrentUser.OpenSubKey("SOFTWARE\ALRERIO\WH\Settings\Custom", True)
             RegKey.SetValue("M", "TL")
             RegKey.SetValue("M2", "TR")
@@ -91,6 +91,8 @@ Public Class CustomActions
                 Case Else
                     RegKey.SetValue("M", "TL")
             End Select
+            ' An empty M2 is showing from the icon only. Checking CBSW writes it back over the default.
+            If MethodC IsNot Nothing AndAlso MethodC = "" Then CBSW.Checked = True
 
             Dim Mute As String = RegKey.GetValue("Ms")
             Select Case Mute
@@ -277,13 +279,13 @@ Public Class CustomActions
     End Sub
 
     Private Sub TBTitle_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles TBTitle.KeyDown
-        If e.KeyCode = Keys.Enter And Not TBTitle.Text.Length = 0 Then
+        If e.KeyCode = Keys.Enter And BAddTitle.Enabled Then
             BAddTitle_Click()
         End If
     End Sub
 
     Private Sub TBName_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles TBName.KeyDown
-        If e.KeyCode = Keys.Enter And Not TBName.Text.Length = 0 Then
+        If e.KeyCode = Keys.Enter And BAddName.Enabled Then
             BAddName_Click()
         End If
     End Sub
@@ -442,7 +444,8 @@ Public Class CustomActions
     End Sub
 
     Private Sub RB2TL_CheckedChanged() Handles RB2TL.CheckedChanged, RB2BL.CheckedChanged, RB2TR.CheckedChanged, RB2BR.CheckedChanged
-        If RegKey Is Nothing Then
+        ' While CBSW is checked, M2 stays empty; unchecking it writes the show corner again.
+        If RegKey Is Nothing Or CBSW.Checked Then
             Exit Sub
         End If
         If RB2TL.Checked Then

@@ -46,9 +46,9 @@ Public Class HIDEwin
         NI1.Icon = Icon.FromHandle(My.Resources.ICO.GetHicon())
         NI1.Visible = Setting("ShowIcon", "True") <> "False"
         ' The defaults are the ones Settings writes: F2 (113) escapes and F1 (112) closes.
-        RegisterHotKey(Handle, HKID.EscapeKey, 0, Setting("EscapeKey", "113"))
-        RegisterHotKey(Handle, HKID.CloseKey, 0, Setting("CloseKey", "112"))
-        If Not NI1.Visible Then RegisterHotKey(Handle, HKID.ToggleIcon, Setting("ToggleIconMods", "0"), Setting("ToggleIconKeyV", "0"))
+        RegisterHotKey(Handle, HKID.EscapeKey, 0, Val(Setting("EscapeKey", "113")))
+        RegisterHotKey(Handle, HKID.CloseKey, 0, Val(Setting("CloseKey", "112")))
+        If Not NI1.Visible Then RegisterHotKey(Handle, HKID.ToggleIcon, Val(Setting("ToggleIconMods", "0")), Val(Setting("ToggleIconKeyV", "0")))
         TMouse.Start()
     End Sub
 

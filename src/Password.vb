@@ -19,6 +19,10 @@ Public Class Password
         RegKey = My.Computer.Registry.CurrentUser.OpenSubKey("SOFTWARE\ALRERIO\WH\Settings")
     End Sub
 
+    Private Sub Password_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+        RegKey.Close()
+    End Sub
+
     Private Sub Password_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.VisibleChanged
         ' Recentres on the primary screen's working area whenever visibility changes.
         Me.Left = CInt((Screen.PrimaryScreen.WorkingArea.Width - Me.Width) / 2)

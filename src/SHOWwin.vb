@@ -74,16 +74,16 @@ Public Class SHOWwin
         End If
     End Sub
     Sub StartForCovert(ByVal PH As String)
-        WindowTitle.Text = ""
         Me.Visible = True
+        WindowTitle.Text = ""
         Covert = True
         CovertHash = PH
         PasswordTB1.Focus()
 
     End Sub
     Sub StartForCustom(ByVal PH As String)
-        WindowTitle.Text = ""
         Me.Visible = True
+        WindowTitle.Text = ""
         Custom = True
         CovertHash = PH
         PasswordTB1.Focus()

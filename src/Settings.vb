@@ -33,7 +33,7 @@ Public Class Settings
         Try
             RegKey = My.Computer.Registry.CurrentUser.OpenSubKey("SOFTWARE\ALRERIO\WH\Settings", True)
             If RegKey Is Nothing Then
-                My.Computer.Registry.CurrentUser.CreateSubKey("SOFTWARE\ALRERIO\WH\Settings")
+                My.Computer.Registry.CurrentUser.CreateSubKey("SOFTWARE\ALRERIO\WH\Settings").Close()
                 RegKey = My.Computer.Registry.CurrentUser.OpenSubKey("SOFTWARE\ALRERIO\WH\Settings", True)
                 ' Defaults for a new key: 112 is F1 for close and 113 is F2 for escape, as mapped
                 ' by GetFKeyString.
@@ -90,16 +90,16 @@ Public Class Settings
                     Case "7"
                         TBKeystrokeToggleIcon.Text = "Ctrl + Alt + Shift + "
                 End Select
-                TBKeystrokeToggleIcon.Text += GetFKeyString(Integer.Parse(CStr(KeyV)))
+                TBKeystrokeToggleIcon.Text += GetFKeyString(Val(CStr(KeyV)))
             Else
                 ' This fires CBAlwaysShowIcon_CheckedChanged, which stores "True" and unregisters
                 ' the toggle hotkey.
                 CBAlwaysShowIcon.Checked = True
             End If
             Dim EKey As String = RegKey.GetValue("EscapeKey")
-            TBEscapeKey.Text = GetFKeyString(Integer.Parse(EKey))
+            TBEscapeKey.Text = GetFKeyString(Val(EKey))
             Dim CKey As String = RegKey.GetValue("CloseKey")
-            TBCloseKey.Text = GetFKeyString(Integer.Parse(CKey))
+            TBCloseKey.Text = GetFKeyString(Val(CKey))
             Dim PPB As String = RegKey.GetValue("PrefferedBrowser")
             ' Each choice falls back to another installed browser when its own is disabled.
             ' Setting Checked fires that button's handler, so the fallback is written back to the
@@ -305,6 +305,8 @@ Public Class Settings
 
 
     Private Sub TBKeystrokeToggleIcon_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles TBKeystrokeToggleIcon.Leave
+        ' Leaving before an F key is taken (Box still 1) drops the modifiers typed so far.
+        If Box = 1 Then TBKeystrokeToggleIcon.Text = ""
         Box = 0
         ReEvaluate()
         ' An empty keystroke means no toggle hotkey, so the icon falls back to always showing.
@@ -411,17 +413,19 @@ Public Class Settings
             Dim runKey As RegistryKey
             runKey = My.Computer.Registry.CurrentUser.OpenSubKey("SOFTWARE\MICROSOFT\WINDOWS\CURRENTVERSION\RUN", True)
             runKey.SetValue("WindowHider", Application.ExecutablePath)
+            runKey.Close()
         Else
             Try
                 Dim runKey As RegistryKey
                 runKey = My.Computer.Registry.CurrentUser.OpenSubKey("SOFTWARE\MICROSOFT\WINDOWS\CURRENTVERSION\RUN", True)
                 runKey.DeleteValue("WindowHider")
+                runKey.Close()
             Catch ex As Exception
             End Try
         End If
     End Sub
     Private Sub Settings_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        If TBKeystrokeToggleIcon.Text = "" Then CBAlwaysShowIcon.Checked = True
+        If TBKeystrokeToggleIcon.Text = "" Or Box = 1 Then CBAlwaysShowIcon.Checked = True
         ' On close, empty or mismatched passwords uncheck the box, and its handler then clears
         ' DPH.
         If ValidatePasswords() = False Then CBDefaultPassword.Checked = False

@@ -40,7 +40,7 @@ Module modEnumWindows
         End Try
         Return True
     End Function
-    Public Function getWindowList(ByRef wList As ArrayList, Optional ByVal errorMessage As String = "") As Boolean
+    Public Function getWindowList(ByRef wList As ArrayList, Optional ByRef errorMessage As String = "") As Boolean
         ' The list is module-level, so it is cleared first to keep earlier enumerations from
         ' piling up.
         windowList.Clear()

@@ -39,6 +39,10 @@ Public Module ProcessExtension
             EntryPoint:="Process32Next")> _
     Private Function Process32Next(ByVal hSnapshot As IntPtr, ByRef lppe As PROCESSENTRY32) As Boolean
     End Function
+    <System.Runtime.InteropServices.DllImportAttribute("kernel32.dll", _
+            EntryPoint:="CloseHandle", SetLastError:=True)> _
+    Private Function CloseHandle(ByVal hObject As IntPtr) As Boolean
+    End Function
     ''' <summary>
     ''' Finds the parent id in a process snapshot. Returns Nothing when the snapshot cannot be taken
     ''' or the process is not in it.
@@ -70,6 +74,7 @@ Public Module ProcessExtension
                 End If
                 next_process = Process32Next(processes, info)
             Loop
+            CloseHandle(processes)
         End If
 
         Return ppid

@@ -1,6 +1,7 @@
 /*
  * Stand-in for the Windows kernel32.dll: the Tool Help process snapshot that Window Hider reads
- * (CreateToolhelp32Snapshot, Process32First, Process32Next), taken from Linux's /proc.
+ * (CreateToolhelp32Snapshot, Process32First, Process32Next), taken from Linux's /proc, and
+ * CloseHandle, which frees a snapshot.
  */
 #include <ctype.h>
 #include <dirent.h>
@@ -71,4 +72,11 @@ int Process32First(Snapshot *s, PROCESSENTRY32 *pe) {
 
 int Process32Next(Snapshot *s, PROCESSENTRY32 *pe) {
     return copy_entry(s, pe);
+}
+
+int CloseHandle(Snapshot *s) {
+    if (!s) return 0;
+    free(s->entries);
+    free(s);
+    return 1;
 }

@@ -97,6 +97,7 @@ End Module
 Class DialogCloser
     Public Messages As New List(Of String)
     Public Closed As New List(Of String)
+    Public Answer As DialogResult = DialogResult.OK
     Private WithEvents Ticker As New Timer With {.Interval = 200}
 
     Sub New(ByVal ParamArray FormNames() As String)
@@ -111,7 +112,7 @@ Class DialogCloser
             If Open.Visible And (Names.Contains(Open.Name) Or Open.GetType().Name = "MessageBoxForm") Then
                 If Open.GetType().Name = "MessageBoxForm" Then
                     Messages.Add(Field(Open, "msgbox_text"))
-                    Open.DialogResult = DialogResult.OK
+                    Open.DialogResult = Answer
                 End If
                 Closed.Add(Open.Name)
                 Open.Close()

@@ -86,7 +86,13 @@ Public Class ScreensTests
         Dim Before As Boolean = Main.NI1.Visible
         Key("ctrl+shift+F5")
         Assert.True(PumpUntil(Function() Main.NI1.Visible <> Before))
-        Form.CBAlwaysShowIcon.Checked = True
+        ' Leaving the box with only a modifier held gives up the hotkey and shows the icon always.
+        Form.TBKeystrokeToggleIcon.Focus()
+        Key("ctrl", "keydown")
+        Form.TBEscapeKey.Focus()
+        Key("ctrl", "keyup")
+        Assert.True(Form.CBAlwaysShowIcon.Checked)
+        Assert.Equal("True", Stored.GetValue("ShowIcon"))
         Form.Close()
         Stored.Close()
     End Sub
@@ -100,6 +106,8 @@ Public Class OtherScreensTests
         Form.Show()
         Form.TBTitle.Text = "Bad;Title"
         Assert.False(Form.BAddTitle.Enabled)
+        Invoke(Form, "TBTitle_KeyDown", Form.TBTitle, New KeyEventArgs(Keys.Enter))
+        Assert.Equal(0, Form.LBTitles.Items.Count)
         For I As Integer = 1 To 9
             Form.TBTitle.Text = "Title" & I
             Invoke(Form, "BAddTitle_Click")
@@ -123,8 +131,15 @@ Public Class OtherScreensTests
         Assert.Contains(Process.GetCurrentProcess().ProcessName.ToLower, Form.LBNames.Items.Cast(Of String))
         List.Close()
         Form.CBEnabled.Checked = False
+        Form.CBSW.Checked = True
+        Form.RBTL.Checked = True
         Form.Close()
         Target.Close()
+        Form = New CustomActions
+        Form.Show()
+        Assert.True(Form.CBSW.Checked)
+        Assert.Equal("", Key.GetValue("M2"))
+        Form.Close()
     End Sub
 
     <Fact>
@@ -133,6 +148,17 @@ Public Class OtherScreensTests
         Form.Show()
         Assert.True(Form.Visible)
         Assert.Equal("1.00", Form.LBLVersionNumber.Text)
+        ' Uninstall leaves a batch file in the temp folder that deletes the program once it ends.
+        ' Shell cannot run it off Windows and raises, after the file is written.
+        Dim Bat As String = IO.Path.Combine(IO.Path.GetTempPath(), "delete.bat")
+        IO.File.Delete(Bat)
+        Dim Closer As New DialogCloser() With {.Answer = DialogResult.Yes}
+        Try
+            Invoke(Form, "Uninstall")
+        Catch ex As Reflection.TargetInvocationException
+        End Try
+        Closer.Stop()
+        Assert.Contains(Application.ExecutablePath, IO.File.ReadAllText(Bat))
         Form.Close()
     End Sub
 
