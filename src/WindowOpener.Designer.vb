@@ -23,29 +23,29 @@ Partial Class WindowOpener
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(WindowOpener))
-        Me.ListBox1 = New System.Windows.Forms.ListBox()
+        Me.LBWindows = New System.Windows.Forms.ListBox()
         Me.Label1 = New System.Windows.Forms.Label()
         Me.Label2 = New System.Windows.Forms.Label()
         Me.Label3 = New System.Windows.Forms.Label()
         Me.Label4 = New System.Windows.Forms.Label()
         Me.Label5 = New System.Windows.Forms.Label()
-        Me.Button1 = New System.Windows.Forms.Button()
-        Me.Button2 = New System.Windows.Forms.Button()
+        Me.BShow = New System.Windows.Forms.Button()
+        Me.BHide = New System.Windows.Forms.Button()
         Me.LBLClass = New System.Windows.Forms.Label()
         Me.LBLHandle = New System.Windows.Forms.Label()
         Me.LBLTitle = New System.Windows.Forms.Label()
         Me.LBLVisible = New System.Windows.Forms.Label()
         Me.LBLPID = New System.Windows.Forms.Label()
-        Me.Button3 = New System.Windows.Forms.Button()
+        Me.BRefresh = New System.Windows.Forms.Button()
         Me.SuspendLayout()
         '
-        'ListBox1
+        'LBWindows
         '
-        Me.ListBox1.FormattingEnabled = True
-        Me.ListBox1.Location = New System.Drawing.Point(12, 12)
-        Me.ListBox1.Name = "ListBox1"
-        Me.ListBox1.Size = New System.Drawing.Size(442, 420)
-        Me.ListBox1.TabIndex = 0
+        Me.LBWindows.FormattingEnabled = True
+        Me.LBWindows.Location = New System.Drawing.Point(12, 12)
+        Me.LBWindows.Name = "LBWindows"
+        Me.LBWindows.Size = New System.Drawing.Size(442, 420)
+        Me.LBWindows.TabIndex = 0
         '
         'Label1
         '
@@ -92,23 +92,23 @@ Partial Class WindowOpener
         Me.Label5.TabIndex = 5
         Me.Label5.Text = "Process ID:"
         '
-        'Button1
+        'BShow
         '
-        Me.Button1.Location = New System.Drawing.Point(12, 503)
-        Me.Button1.Name = "Button1"
-        Me.Button1.Size = New System.Drawing.Size(90, 23)
-        Me.Button1.TabIndex = 6
-        Me.Button1.Text = "Attempt Show"
-        Me.Button1.UseVisualStyleBackColor = True
+        Me.BShow.Location = New System.Drawing.Point(12, 503)
+        Me.BShow.Name = "BShow"
+        Me.BShow.Size = New System.Drawing.Size(90, 23)
+        Me.BShow.TabIndex = 6
+        Me.BShow.Text = "Attempt Show"
+        Me.BShow.UseVisualStyleBackColor = True
         '
-        'Button2
+        'BHide
         '
-        Me.Button2.Location = New System.Drawing.Point(108, 503)
-        Me.Button2.Name = "Button2"
-        Me.Button2.Size = New System.Drawing.Size(90, 23)
-        Me.Button2.TabIndex = 7
-        Me.Button2.Text = "Attempt Hide"
-        Me.Button2.UseVisualStyleBackColor = True
+        Me.BHide.Location = New System.Drawing.Point(108, 503)
+        Me.BHide.Name = "BHide"
+        Me.BHide.Size = New System.Drawing.Size(90, 23)
+        Me.BHide.TabIndex = 7
+        Me.BHide.Text = "Attempt Hide"
+        Me.BHide.UseVisualStyleBackColor = True
         '
         'LBLClass
         '
@@ -155,34 +155,34 @@ Partial Class WindowOpener
         Me.LBLPID.TabIndex = 12
         Me.LBLPID.Text = "PID"
         '
-        'Button3
+        'BRefresh
         '
-        Me.Button3.Location = New System.Drawing.Point(379, 503)
-        Me.Button3.Name = "Button3"
-        Me.Button3.Size = New System.Drawing.Size(75, 23)
-        Me.Button3.TabIndex = 13
-        Me.Button3.Text = "Refresh"
-        Me.Button3.UseVisualStyleBackColor = True
+        Me.BRefresh.Location = New System.Drawing.Point(379, 503)
+        Me.BRefresh.Name = "BRefresh"
+        Me.BRefresh.Size = New System.Drawing.Size(75, 23)
+        Me.BRefresh.TabIndex = 13
+        Me.BRefresh.Text = "Refresh"
+        Me.BRefresh.UseVisualStyleBackColor = True
         '
         'WindowOpener
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(466, 533)
-        Me.Controls.Add(Me.Button3)
+        Me.Controls.Add(Me.BRefresh)
         Me.Controls.Add(Me.LBLPID)
         Me.Controls.Add(Me.LBLVisible)
         Me.Controls.Add(Me.LBLTitle)
         Me.Controls.Add(Me.LBLHandle)
         Me.Controls.Add(Me.LBLClass)
-        Me.Controls.Add(Me.Button2)
-        Me.Controls.Add(Me.Button1)
+        Me.Controls.Add(Me.BHide)
+        Me.Controls.Add(Me.BShow)
         Me.Controls.Add(Me.Label5)
         Me.Controls.Add(Me.Label4)
         Me.Controls.Add(Me.Label3)
         Me.Controls.Add(Me.Label2)
         Me.Controls.Add(Me.Label1)
-        Me.Controls.Add(Me.ListBox1)
+        Me.Controls.Add(Me.LBWindows)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
         Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
         Me.MaximizeBox = False
@@ -193,18 +193,18 @@ Partial Class WindowOpener
         Me.PerformLayout()
 
     End Sub
-    Friend WithEvents ListBox1 As System.Windows.Forms.ListBox
+    Friend WithEvents LBWindows As System.Windows.Forms.ListBox
     Friend WithEvents Label1 As System.Windows.Forms.Label
     Friend WithEvents Label2 As System.Windows.Forms.Label
     Friend WithEvents Label3 As System.Windows.Forms.Label
     Friend WithEvents Label4 As System.Windows.Forms.Label
     Friend WithEvents Label5 As System.Windows.Forms.Label
-    Friend WithEvents Button1 As System.Windows.Forms.Button
-    Friend WithEvents Button2 As System.Windows.Forms.Button
+    Friend WithEvents BShow As System.Windows.Forms.Button
+    Friend WithEvents BHide As System.Windows.Forms.Button
     Friend WithEvents LBLClass As System.Windows.Forms.Label
     Friend WithEvents LBLHandle As System.Windows.Forms.Label
     Friend WithEvents LBLTitle As System.Windows.Forms.Label
     Friend WithEvents LBLVisible As System.Windows.Forms.Label
     Friend WithEvents LBLPID As System.Windows.Forms.Label
-    Friend WithEvents Button3 As System.Windows.Forms.Button
+    Friend WithEvents BRefresh As System.Windows.Forms.Button
 End Class
