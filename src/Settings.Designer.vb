@@ -47,7 +47,7 @@ Partial Class Settings
         Me.C2 = New System.Windows.Forms.Panel()
         Me.TLoaded = New System.Windows.Forms.Timer(Me.components)
         Me.Label1 = New System.Windows.Forms.Label()
-        Me.Label2 = New System.Windows.Forms.Label()
+        Me.LBLCustomActions = New System.Windows.Forms.Label()
         Me.PPrefferedBrowser.SuspendLayout()
         Me.SuspendLayout()
         '
@@ -262,24 +262,24 @@ Partial Class Settings
         Me.Label1.TabIndex = 17
         Me.Label1.Text = "Other Settings:"
         '
-        'Label2
+        'LBLCustomActions
         '
-        Me.Label2.AutoSize = True
-        Me.Label2.Cursor = System.Windows.Forms.Cursors.Hand
-        Me.Label2.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Underline, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label2.ForeColor = System.Drawing.Color.Blue
-        Me.Label2.Location = New System.Drawing.Point(45, 278)
-        Me.Label2.Name = "Label2"
-        Me.Label2.Size = New System.Drawing.Size(80, 13)
-        Me.Label2.TabIndex = 18
-        Me.Label2.Text = "Custom Actions"
+        Me.LBLCustomActions.AutoSize = True
+        Me.LBLCustomActions.Cursor = System.Windows.Forms.Cursors.Hand
+        Me.LBLCustomActions.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Underline, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LBLCustomActions.ForeColor = System.Drawing.Color.Blue
+        Me.LBLCustomActions.Location = New System.Drawing.Point(45, 278)
+        Me.LBLCustomActions.Name = "LBLCustomActions"
+        Me.LBLCustomActions.Size = New System.Drawing.Size(80, 13)
+        Me.LBLCustomActions.TabIndex = 18
+        Me.LBLCustomActions.Text = "Custom Actions"
         '
         'Settings
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(353, 298)
-        Me.Controls.Add(Me.Label2)
+        Me.Controls.Add(Me.LBLCustomActions)
         Me.Controls.Add(Me.Label1)
         Me.Controls.Add(Me.C2)
         Me.Controls.Add(Me.C1)
@@ -335,5 +335,5 @@ Partial Class Settings
     Friend WithEvents C2 As System.Windows.Forms.Panel
     Friend WithEvents TLoaded As System.Windows.Forms.Timer
     Friend WithEvents Label1 As System.Windows.Forms.Label
-    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents LBLCustomActions As System.Windows.Forms.Label
 End Class

@@ -464,8 +464,8 @@ Public Class Settings
         End If
     End Sub
     Private Function ValidatePasswords() As Boolean
-        ' Enumerable.Count counts the characters. Both boxes must be non-empty and equal.
-        If Not Enumerable.Count(TBPassword.Text) = 0 And Not Enumerable.Count(TBConfirm.Text) = 0 And TBPassword.Text = TBConfirm.Text Then
+        ' Both boxes must be non-empty and equal.
+        If Not TBPassword.Text.Length = 0 And Not TBConfirm.Text.Length = 0 And TBPassword.Text = TBConfirm.Text Then
             Return True
         Else
             Return False
@@ -474,7 +474,7 @@ Public Class Settings
 
     Private Sub TBPassword_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TBPassword.TextChanged
         If Loaded = False Then Exit Sub
-        If Enumerable.Count(TBPassword.Text) <> 0 Then
+        If TBPassword.Text.Length <> 0 Then
             C1.BackgroundImage = My.Resources.GC
         Else
             C1.BackgroundImage = My.Resources.RC
@@ -485,7 +485,7 @@ Public Class Settings
 
     Private Sub TBConfirm_TextChanged() Handles TBConfirm.TextChanged
         If Loaded = False Then Exit Sub
-        If Not Enumerable.Count(TBConfirm.Text) = 0 And TBConfirm.Text = TBPassword.Text Then
+        If Not TBConfirm.Text.Length = 0 And TBConfirm.Text = TBPassword.Text Then
             C2.BackgroundImage = My.Resources.GC
             TBEscapeKey.Focus()
             ' The hash is rewritten on every keystroke where both boxes match, not only when the
@@ -535,7 +535,7 @@ Public Class Settings
         End If
     End Sub
 
-    Private Sub Label2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label2.Click
+    Private Sub LBLCustomActions_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LBLCustomActions.Click
         CustomActions.Visible = True
     End Sub
 End Class
