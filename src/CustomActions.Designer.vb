@@ -62,7 +62,7 @@ Partial Class CustomActions
         Me.RB2TL = New System.Windows.Forms.RadioButton()
         Me.Label2 = New System.Windows.Forms.Label()
         Me.CBSW = New System.Windows.Forms.CheckBox()
-        Me.Label6 = New System.Windows.Forms.Label()
+        Me.LBLSettings = New System.Windows.Forms.Label()
         Me.Panel1.SuspendLayout()
         Me.Panel2.SuspendLayout()
         Me.SuspendLayout()
@@ -460,24 +460,24 @@ Partial Class CustomActions
         Me.CBSW.Text = "Only reopen from icon"
         Me.CBSW.UseVisualStyleBackColor = True
         '
-        'Label6
+        'LBLSettings
         '
-        Me.Label6.AutoSize = True
-        Me.Label6.Cursor = System.Windows.Forms.Cursors.Hand
-        Me.Label6.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Underline, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label6.ForeColor = System.Drawing.Color.Blue
-        Me.Label6.Location = New System.Drawing.Point(327, 613)
-        Me.Label6.Name = "Label6"
-        Me.Label6.Size = New System.Drawing.Size(45, 13)
-        Me.Label6.TabIndex = 39
-        Me.Label6.Text = "Settings"
+        Me.LBLSettings.AutoSize = True
+        Me.LBLSettings.Cursor = System.Windows.Forms.Cursors.Hand
+        Me.LBLSettings.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Underline, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LBLSettings.ForeColor = System.Drawing.Color.Blue
+        Me.LBLSettings.Location = New System.Drawing.Point(327, 613)
+        Me.LBLSettings.Name = "LBLSettings"
+        Me.LBLSettings.Size = New System.Drawing.Size(45, 13)
+        Me.LBLSettings.TabIndex = 39
+        Me.LBLSettings.Text = "Settings"
         '
         'CustomActions
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(384, 633)
-        Me.Controls.Add(Me.Label6)
+        Me.Controls.Add(Me.LBLSettings)
         Me.Controls.Add(Me.CBSW)
         Me.Controls.Add(Me.Label1)
         Me.Controls.Add(Me.Panel2)
@@ -563,5 +563,5 @@ Partial Class CustomActions
     Friend WithEvents RB2TL As System.Windows.Forms.RadioButton
     Friend WithEvents Label2 As System.Windows.Forms.Label
     Friend WithEvents CBSW As System.Windows.Forms.CheckBox
-    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents LBLSettings As System.Windows.Forms.Label
 End Class

@@ -148,16 +148,16 @@ Public Class CustomActions
             ' Ts and Ns hold one encrypted string each, with entries joined by ";". Empty pieces
             ' are skipped.
             Dim sr() As String = Split(Services.AES_Decrypt(RegKey.GetValue("Ts"), Pass), ";", -1, CompareMethod.Text)
-            For Each subkey As String In sr
-                If Not subkey = "" Then
-                    LBTitles.Items.Add(subkey)
+            For Each Entry As String In sr
+                If Not Entry = "" Then
+                    LBTitles.Items.Add(Entry)
                 End If
             Next
 
             Dim sr2() As String = Split(Services.AES_Decrypt(RegKey.GetValue("Ns"), Pass), ";", -1, CompareMethod.Text)
-            For Each subkey As String In sr2
-                If Not subkey = "" Then
-                    LBNames.Items.Add(subkey)
+            For Each Entry As String In sr2
+                If Not Entry = "" Then
+                    LBNames.Items.Add(Entry)
                 End If
             Next
 
@@ -443,7 +443,7 @@ Public Class CustomActions
         End If
     End Sub
 
-    Private Sub RB2TL_CheckedChanged() Handles RB2TL.CheckedChanged, RB2BL.CheckedChanged, RB2TR.CheckedChanged, RB2BR.CheckedChanged
+    Private Sub RB2_CheckedChanged() Handles RB2TL.CheckedChanged, RB2BL.CheckedChanged, RB2TR.CheckedChanged, RB2BR.CheckedChanged
         ' While CBSW is checked, M2 stays empty; unchecking it writes the show corner again.
         If RegKey Is Nothing Or CBSW.Checked Then
             Exit Sub
@@ -510,11 +510,11 @@ Public Class CustomActions
             ' Rerun in this order so the hide corner's show option is disabled and any clash is
             ' resolved before M2 is written from the radio buttons.
             RB_CheckedChanged()
-            RB2TL_CheckedChanged()
+            RB2_CheckedChanged()
         End If
     End Sub
 
-    Private Sub Label6_Click(sender As System.Object, e As System.EventArgs) Handles Label6.Click
+    Private Sub LBLSettings_Click(sender As System.Object, e As System.EventArgs) Handles LBLSettings.Click
         Settings.Visible = True
     End Sub
 End Class
