@@ -8,7 +8,6 @@ Public Class Window
     Private CN, T As String
     Private Pd As String = ""
     Private HWND As Integer
-    Private Hn As Boolean
     ''' <summary>
     ''' MenuPosition reads -1 until it is set.
     ''' </summary>
