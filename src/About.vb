@@ -5,8 +5,8 @@ Public Class About
 
     Private Sub About_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         LBLVersionNumber.Text = HIDEwin.MajorVersion.ToString & "." & HIDEwin.MinorVersion.ToString.PadLeft(2, "0")
-        Dim c = (Services.GetLocalProductKey())
-        If c <> "" Then LBLProductKey.Text = c.Substring(0, 5) & " - " & c.Substring(5, 5) & " - " & c.Substring(10, 5) & " - " & c.Substring(15, 5) & " - " & c.Substring(20, 5)
+        Dim ProductKey = Services.GetLocalProductKey()
+        If ProductKey <> "" Then LBLProductKey.Text = ProductKey.Substring(0, 5) & " - " & ProductKey.Substring(5, 5) & " - " & ProductKey.Substring(10, 5) & " - " & ProductKey.Substring(15, 5) & " - " & ProductKey.Substring(20, 5)
     End Sub
 
     Private Sub FAQsToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles FAQsToolStripMenuItem.Click
