@@ -250,53 +250,53 @@ Public Class Settings
     ''' </summary>
     Public Shared Function GetFKeyString(ByVal KeyCode As Integer) As String
         Select Case KeyCode
-            Case 112
+            Case Keys.F1
                 Return "F1"
-            Case 113
+            Case Keys.F2
                 Return "F2"
-            Case 114
+            Case Keys.F3
                 Return "F3"
-            Case 115
+            Case Keys.F4
                 Return "F4"
-            Case 116
+            Case Keys.F5
                 Return "F5"
-            Case 117
+            Case Keys.F6
                 Return "F6"
-            Case 118
+            Case Keys.F7
                 Return "F7"
-            Case 119
+            Case Keys.F8
                 Return "F8"
-            Case 120
+            Case Keys.F9
                 Return "F9"
-            Case 121
+            Case Keys.F10
                 Return "F10"
-            Case 122
+            Case Keys.F11
                 Return "F11"
-            Case 123
+            Case Keys.F12
                 Return "F12"
-            Case 124
+            Case Keys.F13
                 Return "F13"
-            Case 125
+            Case Keys.F14
                 Return "F14"
-            Case 126
+            Case Keys.F15
                 Return "F15"
-            Case 127
+            Case Keys.F16
                 Return "F16"
-            Case 128
+            Case Keys.F17
                 Return "F17"
-            Case 129
+            Case Keys.F18
                 Return "F18"
-            Case 130
+            Case Keys.F19
                 Return "F19"
-            Case 131
+            Case Keys.F20
                 Return "F20"
-            Case 132
+            Case Keys.F21
                 Return "F21"
-            Case 133
+            Case Keys.F22
                 Return "F22"
-            Case 134
+            Case Keys.F23
                 Return "F23"
-            Case 135
+            Case Keys.F24
                 Return "F24"
             Case Else
                 Return ""
