@@ -7,10 +7,12 @@ Public Class ScreensTests
     Public Sub StartGateShowsRegisterAndEndsWhenStillLocked()
         Dim App As New WindowHider.My.MyApplication
         Dim Start As New StartupEventArgs(New ReadOnlyCollection(Of String)(New String() {}))
+        Dim Dialog As Register = WindowHider.My.MyProject.Forms.Register
         Dim Closer As New DialogCloser("Register")
         Invoke(App, "MyApplication_Startup", App, Start)
         Closer.Stop()
         Assert.Contains("Register", Closer.Closed)
+        Assert.True(Dialog.IsDisposed)
         Assert.True(Services.Locked)
         Assert.True(Start.Cancel)
     End Sub

@@ -18,6 +18,7 @@ Namespace My
             ' "-1" means the trial has run out, so Register offers no new one.
             Services.NoTrial = DaysLeft = "-1"
             Register.ShowDialog()
+            Register.Dispose()
             If Services.Locked Then e.Cancel = True
         End Sub
     End Class
